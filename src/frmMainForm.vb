@@ -8,11 +8,6 @@ Public Class frmMainForm
     ''' the log.
     ''' </summary>
     Dim saved As Boolean = True
-    ''' <summary>
-    ''' Separator for the tank name lists in My.Settings.StartUP and in group Tanks strings; a name
-    ''' holding it would be split.
-    ''' </summary>
-    Dim Eldiv As String = "¤"
 
     Private Sub frmMainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The tank selection is stored in settings before the prompt, whatever the answer.
@@ -150,7 +145,7 @@ Public Class frmMainForm
             If dvMain.Count >= 0 Then
                 For iRow = 0 To dgMain.Rows.Count - 1
                     If dgMain.Rows(iRow).Cells(0).Value = e.Item.Text Then
-                        dgMain.Rows.RemoveAt(iRow)
+                        dvMain(iRow).Delete()
                         Exit Sub
                     End If
                 Next

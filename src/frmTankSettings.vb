@@ -36,7 +36,7 @@ Public Class frmTankSettings
       End If
     Next
     'Rewrite all modificiation to file on disk
-    dsSett.WriteXml(path:=FullPath, mode:=XmlWriteMode.WriteSchema)
+    dsSett.WriteXml(fileName:=FullPath, mode:=XmlWriteMode.WriteSchema)
     'Need to reopen all all settingsfiles and update 
     'his datasource to settings controls on form 
     OpenShipSettings()

@@ -1,0 +1,49 @@
+''' <summary>
+''' Test helper: answers the modal dialogs and message boxes that a job opens, in the order given,
+''' and keeps their texts (a message box's text, else the form's title).
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly seen As New List(Of Form)
+    Public ReadOnly Texts As New List(Of String)
+    Private WithEvents timer As New Timer With {.Interval = 30}
+
+    Sub New(ParamArray actions() As Action(Of Form))
+        For Each a As Action(Of Form) In actions
+            answers.Enqueue(a)
+        Next
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+        seen.RemoveAll(Function(frm) Not frm.Visible)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If frm.Modal AndAlso frm.Visible AndAlso Not seen.Contains(frm) Then
+                seen.Add(frm)
+                Dim field = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Texts.Add(If(field Is Nothing, frm.Text, CStr(field.GetValue(frm))))
+                If answers.Count > 0 Then answers.Dequeue()(frm) Else frm.Close()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Clicks the button of that text (without its '&amp;').</summary>
+    Shared Function Click(text As String) As Action(Of Form)
+        Return Sub(frm) Find(Of Button)(frm, Function(b) b.Text.Replace("&", "") = text).PerformClick()
+    End Function
+
+    Shared Function Find(Of T As Control)(parent As Control, match As Func(Of T, Boolean)) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T AndAlso match(CType(c, T)) Then Return CType(c, T)
+            Dim inner As T = Find(c, match)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class
