@@ -16,7 +16,7 @@ Public Class frmMainForm
         If saved = False Then
             Select Case MsgBox("Do you want save readings in Log file?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
-                    If IO.File.Exists(Application.StartupPath & "\" & My.Settings.LogFileName) = False Then
+                    If IO.File.Exists(My.Settings.LogFileName) = False Then
                         Call NewToolStripButton.PerformClick()
                     End If
                     If SaveInLog() = True Then

@@ -23,7 +23,9 @@ Friend Class Dialogs
                 seen.Add(frm)
                 Dim field = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Texts.Add(If(field Is Nothing, frm.Text, CStr(field.GetValue(frm))))
-                If answers.Count > 0 Then answers.Dequeue()(frm) Else frm.Close()
+                ' An answer runs after the tick, so that the timer can answer a dialog the answer opens.
+                Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(x) x.Close())
+                frm.BeginInvoke(answer, frm)
                 Exit For
             End If
         Next

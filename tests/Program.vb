@@ -3,6 +3,8 @@
 ''' and reaches the protected event raisers of controls.
 ''' </summary>
 Friend Module Program
+    Friend ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "TankCalculatorTests")
+
     ''' <summary>
     ''' Writes TankSettings.xml with ship "MV Test" and, for each name, the tank table of rows
     ''' 0/100/200 cm and trims -1/0/1 holding 0/0/0, 50/52/54, 100/104/108.
@@ -33,6 +35,9 @@ Friend Module Program
 
     ''' <summary>A first start: no settings, groups or remembered tanks.</summary>
     Sub Clean()
+        IO.Directory.CreateDirectory(Folder)
+        frmMain.mdlOpenSettings.FullPath = IO.Path.Combine(Folder, "TankSettings.xml")
+        frmMain.Var.GroupPats = IO.Path.Combine(Folder, "TankGroups.xml")
         IO.File.Delete(frmMain.mdlOpenSettings.FullPath)
         IO.File.Delete(frmMain.Var.GroupPats)
         frmMain.Var.dsGroups = New DataSet
