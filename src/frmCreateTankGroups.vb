@@ -25,6 +25,8 @@ Public Class frmCreateTankGroups
 
     Private Sub cbGroupsName_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbGroupsName.SelectedIndexChanged
         lstTanksInGroup.Clear()
+        ' Mono raises this event with no selection when the selected group is removed.
+        If cbGroupsName.SelectedIndex < 0 Then Exit Sub
         Dim lsTanks As String = ""
         Dim lsTanksArr() As String
         Dim lsGroupNAme As String = cbGroupsName.Items(cbGroupsName.SelectedIndex)
