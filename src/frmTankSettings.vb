@@ -168,6 +168,8 @@ Public Class frmTankSettings
   End Sub
 
   Private Sub cbTankList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTankList.SelectedIndexChanged
+    ' Mono raises this event with no selection when the selected tank is removed.
+    If cbTankList.SelectedIndex < 0 Then Exit Sub
     ' Update dataview reference 
     dvTankSett = dsSett.Tables.Item(cbTankList.SelectedItem).DefaultView
     ' Sort the dataview 

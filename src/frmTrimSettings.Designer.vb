@@ -21,6 +21,7 @@ Partial Class frmTrimSettings
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.dgTrims = New System.Windows.Forms.DataGridView()
+        Me.clmTrim = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.btnSave = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
         CType(Me.dgTrims, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -38,11 +39,17 @@ Partial Class frmTrimSettings
         'dgTrims
         '
         Me.dgTrims.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.dgTrims.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.clmTrim})
         Me.dgTrims.Location = New System.Drawing.Point(23, 40)
         Me.dgTrims.Name = "dgTrims"
         Me.dgTrims.RowTemplate.Height = 24
         Me.dgTrims.Size = New System.Drawing.Size(200, 230)
         Me.dgTrims.TabIndex = 1
+        '
+        'clmTrim
+        '
+        Me.clmTrim.HeaderText = "Trim"
+        Me.clmTrim.Name = "Trim"
         '
         'btnSave
         '
@@ -87,6 +94,7 @@ Partial Class frmTrimSettings
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents dgTrims As System.Windows.Forms.DataGridView
+    Friend WithEvents clmTrim As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents btnSave As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
 End Class

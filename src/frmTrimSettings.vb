@@ -1,22 +1,22 @@
+''' <summary>
+''' The trims are typed into an unbound grid and copied into the "Trim" column of dvTrimSett on
+''' Save: under Mono a grid bound to an empty view adds two rows for the first one typed.
+''' </summary>
 Public Class frmTrimSettings
 
-    ''' <summary>
-    ''' Cancel drops the trims typed since the last save.
-    ''' </summary>
-    Private Sub frmTrimSettings_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        dgTrims.EndEdit()
-        dvTrimSett.Table.RejectChanges()
-        dgTrims.DataSource = Nothing
-    End Sub
-
     Private Sub frmTrimSettings_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        'Set the View
-        dvTrimSett = dsSett.Tables(1).DefaultView
-        dgTrims.DataSource = dvTrimSett
+        dgTrims.Rows.Clear()
+        For Each trim As DataRowView In dvTrimSett
+            dgTrims.Rows.Add(trim("Trim"))
+        Next
     End Sub
 
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
         dgTrims.EndEdit()
+        dvTrimSett.Table.Rows.Clear()
+        For Each row As DataGridViewRow In dgTrims.Rows
+            If Convert.ToString(row.Cells(0).Value) <> "" Then dvTrimSett.Table.Rows.Add(row.Cells(0).Value)
+        Next
         With dsSett
             .AcceptChanges()
             .WriteXml(FullPath, XmlWriteMode.WriteSchema)

@@ -10,8 +10,8 @@ Module mdlOpenSettings
     Public dvTankSett As DataView
 
     ''' <summary>
-    ''' Reads FullPath with its schema into dsSett, so the forms bound to the old tables must be
-    ''' bound again.
+    ''' Reads FullPath with its schema into a new dsSett; forms bound to the old tables keep them
+    ''' until they bind again.
     ''' </summary>
     Sub OpenShipSettings()
         dsSett = New DataSet

@@ -18,8 +18,9 @@ Friend Class Dialogs
 
     Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
         seen.RemoveAll(Function(frm) Not frm.Visible)
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If frm.Modal AndAlso frm.Visible AndAlso Not seen.Contains(frm) Then
+        ' Only the dialog opened last is answered, once.
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).Reverse().Take(1)
+            If Not seen.Contains(frm) Then
                 seen.Add(frm)
                 Dim field = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Texts.Add(If(field Is Nothing, frm.Text, CStr(field.GetValue(frm))))

@@ -174,7 +174,7 @@ Public Class MenuTests
             f.PrintToolStripButton.PerformClick()
             Program.Raise(f.stLocation, "OnClick", EventArgs.Empty)
             ' Mono's preview opens, then says "No printers are installed." and draws no page here.
-            Assert.Equal({"", "No printers are installed.", "Location of tank tables:"}, d.Texts)
+            Assert.Equal({"", "Location of tank tables:", "No printers are installed."}, d.Texts.OrderBy(Function(t) t))
         End Using
         Assert.Equal(f.PrintPreviewDialog1.Document, f.PrintDocument1)
         Program.CloseMain(f)

@@ -43,6 +43,10 @@ Friend Module Program
         frmMain.Var.dsGroups = New DataSet
         frmMain.My.Settings.StartUP = ""
         frmMain.My.Settings.LogFileName = ""
+        ' Each test starts with new dialogs, as a new start of the program does.
+        frmMain.My.Forms.frmTankSettings = Nothing
+        frmMain.My.Forms.frmCreateTankGroups = Nothing
+        frmMain.My.Forms.Form1 = Nothing
     End Sub
 
     ''' <summary>Closes the main form, answering No to saving the readings in the log.</summary>
@@ -63,6 +67,11 @@ Friend Module Program
     ''' <summary>Calls a control's protected On... method, as a user's action would.</summary>
     Sub Raise(target As Object, method As String, args As EventArgs)
         target.GetType.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Moves to the grid's new row, as Enter after the last value does, which commits the row.</summary>
+    Sub NextRow(grid As DataGridView)
+        grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(0)
     End Sub
 
     ''' <summary>Types a value into a grid cell and ends the edit.</summary>
