@@ -145,6 +145,7 @@ Public Class frmMainForm
             If dvMain.Count >= 0 Then
                 For iRow = 0 To dgMain.Rows.Count - 1
                     If dgMain.Rows(iRow).Cells(0).Value = e.Item.Text Then
+                        ' The bound row is deleted: under Mono, Rows.RemoveAt leaves it in tblMeasure.
                         dvMain(iRow).Delete()
                         Exit Sub
                     End If

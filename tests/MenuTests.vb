@@ -2,12 +2,11 @@
 <Collection("UI")>
 Public Class MenuTests
 
-    Private Shared Function Type(box As TextBox, text As String) As Boolean
+    Private Shared Sub Type(box As TextBox, text As String)
         box.Text = text
         ' Leaving the box pushes the text into the bound table.
         box.DataBindings(0).WriteValue()
-        Return True
-    End Function
+    End Sub
 
     <Fact>
     Sub SetShipSavesNameAndImoForTheNextTitle()
@@ -166,6 +165,8 @@ Public Class MenuTests
         Program.Clean()
         Program.WriteSettings("T1", "T2")
         Dim f = Readings(Program.StartMain())
+        Dim pages As Integer = 0
+        AddHandler f.PrintDocument1.PrintPage, Sub() pages += 1
         Using d As New Dialogs(Sub(frm)
                                    Threading.Thread.Sleep(500)
                                    Application.DoEvents()
@@ -173,9 +174,10 @@ Public Class MenuTests
                                End Sub, Sub(frm) frm.Close())
             f.PrintToolStripButton.PerformClick()
             Program.Raise(f.stLocation, "OnClick", EventArgs.Empty)
-            ' Mono's preview opens, then says "No printers are installed." and draws no page here.
-            Assert.Equal({"", "Location of tank tables:", "No printers are installed."}, d.Texts.OrderBy(Function(t) t))
+            Assert.Equal({"", "Location of tank tables:"}, d.Texts)
         End Using
+        ' Mono's preview draws its pages only where a printer is installed (.ci/run adds one).
+        Assert.Equal(1, pages)
         Assert.Equal(f.PrintPreviewDialog1.Document, f.PrintDocument1)
         Program.CloseMain(f)
     End Sub
