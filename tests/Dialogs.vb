@@ -17,11 +17,12 @@ Friend Class Dialogs
     End Sub
 
     Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
-        seen.RemoveAll(Function(frm) Not frm.Visible)
         ' Only the dialog opened last is answered, once.
         For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).Reverse().Take(1)
             If Not seen.Contains(frm) Then
                 seen.Add(frm)
+                ' A dialog shown again is answered again.
+                AddHandler frm.FormClosed, Sub() seen.Remove(frm)
                 Dim field = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Texts.Add(If(field Is Nothing, frm.Text, CStr(field.GetValue(frm))))
                 ' An answer runs after the tick, so that the timer can answer a dialog the answer opens.

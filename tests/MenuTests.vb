@@ -46,51 +46,42 @@ Public Class MenuTests
         Program.Type(f.dgMain, 1, "Trim [m]", "0")
         Program.Type(f.dgMain, 1, "SOUNDING [cm]", "200")
         Dim offered As String() = Nothing
-        Dim editor = frmMain.My.Forms.frmCreateTankGroups
-        Dim lookAndClose = Sub(frm As Form)
-                               offered = frmMain.My.Forms.frmCreateTankGroups.lstTankListForGroups.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
-                               frm.Close()
-                           End Sub
-        Using d As New Dialogs(lookAndClose)
-            f.tsTankGroups.PerformClick()
-        End Using
-        Assert.Equal({"T1", "T2", "T3"}, offered)
-
-        ' The editor's buttons, with the editor shown without blocking the test.
-        editor.Show()
         Using d As New Dialogs(Sub(frm)
+                                   Dim groups = CType(frm, frmMain.frmCreateTankGroups)
+                                   groups.btnNewGroup.PerformClick()
+                                   Check(groups.lstTankListForGroups, "T1", "T2")
+                                   Program.Raise(groups.lblAddTank, "OnClick", EventArgs.Empty)
+                                   Check(groups.lstTanksInGroup, "T2")
+                                   Program.Raise(groups.lblRemoveTank, "OnClick", EventArgs.Empty)
+                                   groups.Button1.PerformClick()
+                               End Sub,
+                               Sub(frm)
                                    Dialogs.Find(Of TextBox)(frm, Function(b) True).Text = "Wing tanks"
                                    Dialogs.Click("OK")(frm)
-                               End Sub)
-            editor.btnNewGroup.PerformClick()
-        End Using
-        Check(editor.lstTankListForGroups, "T1", "T2")
-        Program.Raise(editor.lblAddTank, "OnClick", EventArgs.Empty)
-        Check(editor.lstTanksInGroup, "T2")
-        Program.Raise(editor.lblRemoveTank, "OnClick", EventArgs.Empty)
-        editor.Button1.PerformClick()
-        Dim ds As New DataSet
-        ds.ReadXml(frmMain.Var.GroupPats)
-        Assert.Equal("T1", ds.Tables(0).Rows(0)("Tanks"))
+                               End Sub,
+                               Sub(frm)
+                                   Dim groups = CType(frm, frmMain.frmCreateTankGroups)
+                                   offered = groups.lstTankListForGroups.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                                   groups.btnDeleteGroup.PerformClick()
+                                   groups.Button1.PerformClick()
+                               End Sub,
+                               Dialogs.Click("Yes"))
+            f.tsTankGroups.PerformClick()
+            Assert.Equal("Wing tanks", f.cbGroups.Text)
+            Assert.Equal({"T1"}, f.lstGrTanks.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal("52 m³ / 0 MT", f.Label3.Text)
+            Dim ds As New DataSet
+            ds.ReadXml(frmMain.Var.GroupPats)
+            Assert.Equal("T1", ds.Tables(0).Rows(0)("Tanks"))
 
-        ' A right click on the group's tanks opens the editor again, offering only ungrouped tanks.
-        Using d As New Dialogs(lookAndClose)
+            ' A right click on the group's tanks opens the editor again, offering only ungrouped tanks.
             Program.Raise(f.lstGrTanks, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+            Assert.Equal({"T2", "T3"}, offered)
+            Assert.Equal(0, f.cbGroups.Items.Count)
+            ds = New DataSet
+            ds.ReadXml(frmMain.Var.GroupPats)
+            Assert.Equal(0, ds.Tables(0).Rows.Count)
         End Using
-        Assert.Equal({"T2", "T3"}, offered.Distinct())
-        Assert.Equal("Wing tanks", f.cbGroups.Text)
-        Assert.Equal({"T1"}, f.lstGrTanks.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-        Assert.Equal("52 m³ / 0 MT", f.Label3.Text)
-
-        editor = frmMain.My.Forms.frmCreateTankGroups
-        editor.Show()
-        Using d As New Dialogs(Dialogs.Click("Yes"))
-            editor.btnDeleteGroup.PerformClick()
-        End Using
-        editor.Button1.PerformClick()
-        ds = New DataSet
-        ds.ReadXml(frmMain.Var.GroupPats)
-        Assert.Equal(0, ds.Tables(0).Rows.Count)
         Program.CloseMain(f)
     End Sub
 
