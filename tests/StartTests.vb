@@ -85,6 +85,25 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Sub TrimColumnsStoredDescendingGiveTheSameVolume()
+        Program.Clean()
+        Program.WriteSettings("T1")
+        Dim ds As New DataSet
+        ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
+        For Each trim As String In {"1", "0", "-1"}
+            ds.Tables("T1").Columns(trim).SetOrdinal(ds.Tables("T1").Columns.Count - 1)
+        Next
+        ds.WriteXml(frmMain.mdlOpenSettings.FullPath, XmlWriteMode.WriteSchema)
+        Dim f = Program.StartMain()
+        f.lstTankList.Items("T1").Checked = True
+        Program.Type(f.dgMain, 0, "Trim [m]", "0.5")
+        Program.Type(f.dgMain, 0, "SOUNDING [cm]", "104")
+        Assert.Equal({"Sound", "1", "0", "-1"}, f.dgTankValues.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
+        Assert.Equal("55.12", CStr(f.dgMain.Rows(0).Cells("Volume [m³]").Value))
+        Program.CloseMain(f)
+    End Sub
+
+    <Fact>
     Sub ToolbarBoxesFillEveryRowAndRecalculate()
         Program.Clean()
         Program.WriteSettings("T1", "T2")
