@@ -12,6 +12,17 @@ Public Class ExcelTests
         Return f
     End Function
 
+    ''' <summary>Saves the readings in a new log, then opens that log.</summary>
+    Private Shared Function SavedLogOpened(f As frmMain.frmMainForm, name As String) As frmMain.frmSoundLog
+        Dim logFile As String = IO.Path.Combine(Program.Folder, name)
+        IO.File.Delete(logFile)
+        Using d As New Dialogs(MenuTests.ChooseFile(logFile, "Save"), Dialogs.Click("OK"), MenuTests.ChooseFile(logFile, "Open"))
+            f.SaveToolStripButton.PerformClick()
+            f.OpenToolStripButton.PerformClick()
+        End Using
+        Return Application.OpenForms.OfType(Of frmMain.frmSoundLog).Single()
+    End Function
+
     <Fact>
     Sub CopyPutsTheMainGridWithHeadersOnTheClipboard()
         Dim f = Readings()
@@ -34,13 +45,7 @@ Public Class ExcelTests
         End Using
         Assert.Contains("Sound" & vbTab & "-1" & vbTab & "0" & vbTab & "1" & vbLf & vbTab & "0" & vbTab & "0", Clipboard.GetText().Replace(vbCr, ""))
 
-        Dim logFile As String = IO.Path.Combine(Program.Folder, "Copy.log")
-        IO.File.Delete(logFile)
-        Using d As New Dialogs(MenuTests.ChooseFile(logFile, "Save"), Dialogs.Click("OK"), MenuTests.ChooseFile(logFile, "Open"))
-            f.SaveToolStripButton.PerformClick()
-            f.OpenToolStripButton.PerformClick()
-        End Using
-        Dim log = Application.OpenForms.OfType(Of frmMain.frmSoundLog).Single()
+        Dim log = SavedLogOpened(f, "Copy.log")
         log.tsCopy.PerformClick()
         Dim lines = Clipboard.GetText().Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.StartsWith(vbTab & "Date" & vbTab & "Tank Name", lines(0))
@@ -70,13 +75,7 @@ Public Class ExcelTests
         Assert.StartsWith("Tank Name" & vbTab & "SOUNDING [cm]", sheet(3))
         Assert.StartsWith("T1" & vbTab & "104" & vbTab & vbTab & "0.5" & vbTab & "55.12" & vbTab & "51% / 108", sheet(4))
 
-        Dim logFile As String = IO.Path.Combine(Program.Folder, "Export.log")
-        IO.File.Delete(logFile)
-        Using d As New Dialogs(MenuTests.ChooseFile(logFile, "Save"), Dialogs.Click("OK"), MenuTests.ChooseFile(logFile, "Open"))
-            f.SaveToolStripButton.PerformClick()
-            f.OpenToolStripButton.PerformClick()
-        End Using
-        Dim log = Application.OpenForms.OfType(Of frmMain.frmSoundLog).Single()
+        Dim log = SavedLogOpened(f, "Export.log")
         sheet = Shown(Sub() log.tsExport.PerformClick()).Split({Environment.NewLine}, StringSplitOptions.None)
         Assert.Equal({"Sounding Log", "Sounding Log"}, {sheet(0), sheet(1).TrimEnd(CChar(vbTab))})
         Assert.StartsWith("Date" & vbTab & "Tank Name", sheet(3))

@@ -40,7 +40,6 @@ Friend Module Program
         frmMain.Var.GroupPats = IO.Path.Combine(Folder, "TankGroups.xml")
         IO.File.Delete(frmMain.mdlOpenSettings.FullPath)
         IO.File.Delete(frmMain.Var.GroupPats)
-        frmMain.Var.dsGroups = New DataSet
         frmMain.My.Settings.StartUP = ""
         frmMain.My.Settings.LogFileName = ""
         ' Each test starts with new dialogs, as a new start of the program does.
@@ -56,6 +55,7 @@ Friend Module Program
         End Using
     End Sub
 
+    ''' <summary>A start of the program: the groups data set is new, as in a new process.</summary>
     Function StartMain() As frmMain.frmMainForm
         frmMain.Var.dsGroups = New DataSet
         Dim f As New frmMain.frmMainForm
