@@ -40,11 +40,13 @@ Public Class frmTankSettings
     'Need to reopen all all settingsfiles and update 
     'his datasource to settings controls on form 
     OpenShipSettings()
+    cbTankList_SelectedIndexChanged(sender, e)
   End Sub
 
   ''' <remarks>Initially form is loaded with settings file stored on disk</remarks>
   Private Sub frmTankSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     stLocation.Text = "Location:  " & Application.StartupPath & "\TankSettings.xml"
+    AddHandler dgTankTable.Rows.CollectionChanged, AddressOf dgTankTable_RowsChanged
 
     ' If the dataset have more than 2 tables (0 is for Ullage, 1 is for trim) 
     If dsSett.Tables.Count > 2 Then
@@ -170,13 +172,23 @@ Public Class frmTankSettings
   Private Sub cbTankList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbTankList.SelectedIndexChanged
     ' Mono raises this event with no selection when the selected tank is removed.
     If cbTankList.SelectedIndex < 0 Then Exit Sub
+    ' Clearing the grid first writes a row still being typed into the tank it belongs to.
+    dgTankTable.Rows.Clear()
     ' Update dataview reference 
     dvTankSett = dsSett.Tables.Item(cbTankList.SelectedItem).DefaultView
     ' Sort the dataview 
     dvTankSett.Sort = dvTankSett.Table.Columns.Item(0).ColumnName
     ' Bind the dataview to the grid
     Source.DataSource = dvTankSett
-    dgTankTable.DataSource = Source
+    ' Under Mono a grid bound to the view loses the rows typed into its new row, so the grid is
+    ' filled from the view, each row holding its DataRow, and edits are written back to the rows.
+    dgTankTable.Columns.Clear()
+    For Each column As DataColumn In dvTankSett.Table.Columns
+      dgTankTable.Columns(dgTankTable.Columns.Add(column.ColumnName, column.ColumnName)).ValueType = column.DataType
+    Next
+    For Each item As DataRowView In dvTankSett
+      dgTankTable.Rows(dgTankTable.Rows.Add(item.Row.ItemArray)).Tag = item.Row
+    Next
 
     ' We can not sort DataGridView when the datasource is a custom DataSource
     For i As Integer = 1 To dgTankTable.Columns.Count - 1
@@ -195,6 +207,26 @@ Public Class frmTankSettings
     ' Concludes edit operation and pushes changes
     ' back to underlying DataView in binding source.
     Source.EndEdit()
+    WriteToRow(dgTankTable.Rows(e.RowIndex), {dgTankTable.Rows(e.RowIndex).Cells(e.ColumnIndex)})
+  End Sub
+
+  ''' <remarks>Mono keeps a row typed into the new row new until its edit ends, so it is written when left.</remarks>
+  Private Sub dgTankTable_RowLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgTankTable.RowLeave
+    If dgTankTable.Rows(e.RowIndex).Tag Is Nothing Then WriteToRow(dgTankTable.Rows(e.RowIndex), dgTankTable.Rows(e.RowIndex).Cells)
+  End Sub
+
+  ''' <summary>Writes cells of a grid row into its DataRow; a row typed into the new row gets one.</summary>
+  Private Sub WriteToRow(ByVal row As DataGridViewRow, ByVal cells As IEnumerable)
+    If row.IsNewRow Then Exit Sub
+    If row.Tag Is Nothing Then row.Tag = dvTankSett.Table.Rows.Add()
+    For Each cell As DataGridViewCell In cells
+      CType(row.Tag, DataRow)(cell.ColumnIndex) = If(cell.Value, DBNull.Value)
+    Next
+  End Sub
+
+  ''' <remarks>A row the user deletes takes its DataRow with it (Mono raises no UserDeletingRow).</remarks>
+  Private Sub dgTankTable_RowsChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CollectionChangeEventArgs)
+    If e.Action = System.ComponentModel.CollectionChangeAction.Remove AndAlso e.Element.Tag IsNot Nothing Then CType(e.Element.Tag, DataRow).Delete()
   End Sub
 
   Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click

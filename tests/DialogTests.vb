@@ -12,13 +12,20 @@ Public Class DialogTests
                                    tank.tbTankName.Text = "T9"
                                    tank.rbUllage.Checked = True
                                    tank.Button1.PerformClick()
-                                   Program.Type(tank.dgTankTable, 0, "Ullage", "0")
+                                   Dim grid = tank.dgTankTable
+                                   Program.Type(grid, 0, "Ullage", "0")
                                    For Each value In {"-1", "0", "1"}
-                                       Program.Type(tank.dgTankTable, 0, value, CStr(100 + 4 * (CInt(value) + 1)))
+                                       Program.Type(grid, 0, value, CStr(100 + 4 * (CInt(value) + 1)))
                                    Next
-                                   ' Mono's grid mis-adds rows typed into its new row (two rows, values
-                                   ' in the wrong one), so the second row goes straight into the table.
-                                   frmMain.mdlOpenSettings.dvTankSett.Table.Rows.Add(200, "0", "0", "0")
+                                   tank.SaveToolStripButton.PerformClick()
+                                   ' Rows typed into the new row after a save; the last one deleted by the Delete key.
+                                   Program.Type(grid, grid.NewRowIndex, "Ullage", "200")
+                                   For Each value In {"-1", "0", "1"}
+                                       Program.Type(grid, 1, value, "0")
+                                   Next
+                                   Program.Type(grid, grid.NewRowIndex, "Ullage", "300")
+                                   grid.Rows(2).Selected = True
+                                   Program.Raise(grid, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Delete))
                                    tank.SaveToolStripButton.PerformClick()
                                    tank.Close()
                                End Sub,
