@@ -1,5 +1,4 @@
 Public Class frmTankSettings
-  Public Source As BindingSource = New BindingSource
   ''' <summary>
   ''' The default matches rbSound, which is checked when the form opens.
   ''' </summary>
@@ -26,9 +25,6 @@ Public Class frmTankSettings
   Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
     ' All changes are accepted 
     dsSett.AcceptChanges()
-    ' Concludes edit operation and pushes changes
-    ' back to underlying DataView in binding source.
-    Source.EndEdit()
     ' Rows with no sounding or ullage value in column 0 are deleted before the dataset is written.
     For Each item As DataRowView In dvTankSett
       If IsDBNull(item.Row.Item(0)) Then
@@ -178,8 +174,6 @@ Public Class frmTankSettings
     dvTankSett = dsSett.Tables.Item(cbTankList.SelectedItem).DefaultView
     ' Sort the dataview 
     dvTankSett.Sort = dvTankSett.Table.Columns.Item(0).ColumnName
-    ' Bind the dataview to the grid
-    Source.DataSource = dvTankSett
     ' Under Mono a grid bound to the view loses the rows typed into its new row, so the grid is
     ' filled from the view, each row holding its DataRow, and edits are written back to the rows.
     dgTankTable.Columns.Clear()
@@ -204,9 +198,7 @@ Public Class frmTankSettings
   Private Sub dgTankTable_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgTankTable.CellEndEdit
     ' Enable save after end edit
     SaveToolStripButton.Enabled = True
-    ' Concludes edit operation and pushes changes
-    ' back to underlying DataView in binding source.
-    Source.EndEdit()
+    ' Pushes the change back to the DataRow of the grid row.
     WriteToRow(dgTankTable.Rows(e.RowIndex), {dgTankTable.Rows(e.RowIndex).Cells(e.ColumnIndex)})
   End Sub
 
