@@ -69,7 +69,8 @@ Public Class frmCreateTankGroups
             End If
         Next
         ' Checked items are removed in a second pass so the copy loop above keeps stable indices.
-        For Each Item As ListViewItem In lstTankListForGroups.Items
+        ' It walks a copy: Mono's enumerator walks the live list and skips the item after a removed one.
+        For Each Item As ListViewItem In New ArrayList(lstTankListForGroups.Items)
             If Item.Checked = True Then
                 Item.Remove()
             End If
@@ -94,7 +95,7 @@ Public Class frmCreateTankGroups
 
             End If
         Next
-        For Each Item As ListViewItem In lstTanksInGroup.Items
+        For Each Item As ListViewItem In New ArrayList(lstTanksInGroup.Items)
             If Item.Checked = True Then
                 Item.Remove()
             End If

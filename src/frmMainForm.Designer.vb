@@ -303,6 +303,8 @@ Partial Class frmMainForm
         Me.tbTrim.Name = "tbTrim"
         Me.tbTrim.Padding = New System.Windows.Forms.Padding(0, 4, 0, 0)
         Me.tbTrim.Size = New System.Drawing.Size(50, 27)
+        ' Mono sizes a toolbar text box by its text; each box keeps its width here as its least width.
+        Me.tbTrim.TextBox.MinimumSize = New System.Drawing.Size(50, 0)
         Me.tbTrim.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.tbTrim.ToolTipText = "Enter a trim value"
         '
@@ -325,6 +327,7 @@ Partial Class frmMainForm
         Me.tbTemp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tbTemp.Name = "tbTemp"
         Me.tbTemp.Size = New System.Drawing.Size(50, 27)
+        Me.tbTemp.TextBox.MinimumSize = New System.Drawing.Size(50, 0)
         Me.tbTemp.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'ToolStripLabel2
@@ -340,6 +343,7 @@ Partial Class frmMainForm
         Me.tbSpecGrav.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tbSpecGrav.Name = "tbSpecGrav"
         Me.tbSpecGrav.Size = New System.Drawing.Size(100, 27)
+        Me.tbSpecGrav.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         Me.tbSpecGrav.TextBoxTextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'ToolStripSeparator7

@@ -110,6 +110,10 @@ Public Class frmMainForm
             Next
 
         Else
+            ' Items.Clear raises no ItemChecked; unchecking first takes the tanks' rows out of the grid.
+            For Each itm As ListViewItem In lstTankList.Items
+                itm.Checked = False
+            Next
             lstTankList.Items.Clear()
             Exit Sub
 

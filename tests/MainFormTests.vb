@@ -108,6 +108,7 @@ Public Class MainFormTests
         Program.Clean()
         Program.WriteSettings("T1", "T2")
         Dim f = Program.StartMain()
+        Assert.Equal({50, 50, 100}, {f.tbTrim, f.tbTemp, f.tbSpecGrav}.Select(Function(b) b.TextBox.Width))
         f.lstTankList.Items("T1").Checked = True
         f.lstTankList.Items("T2").Checked = True
         Program.Type(f.dgMain, 0, "SOUNDING [cm]", "104")
@@ -139,6 +140,15 @@ Public Class MainFormTests
         Assert.False(ds.Tables.Contains("T3"))
         Assert.True(ds.Tables.Contains("T2"))
         Assert.Equal({"T2"}, f.lstTankList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal(0, f.dgMain.Rows.Count)
+
+        ' The last tank, checked, leaves the list and the grid too.
+        f.lstTankList.Items("T2").Checked = True
+        Using d As New Dialogs(Dialogs.Click("Yes"))
+            f.lstTankList.Items("T2").Selected = True
+            Program.Raise(f.lstTankList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        End Using
+        Assert.Equal(0, f.lstTankList.Items.Count)
         Assert.Equal(0, f.dgMain.Rows.Count)
         Program.CloseMain(f)
     End Sub

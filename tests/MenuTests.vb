@@ -28,6 +28,10 @@ Public Class MenuTests
         Program.CloseMain(f)
     End Sub
 
+    Private Shared Function Names(list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
     Private Shared Function Check(list As ListView, ParamArray names() As String) As ListView
         For Each name As String In names
             list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Checked = True
@@ -46,13 +50,19 @@ Public Class MenuTests
         Program.Type(f.dgMain, 1, "Trim [m]", "0")
         Program.Type(f.dgMain, 1, "SOUNDING [cm]", "200")
         Dim offered As String() = Nothing
+        ' Two tanks are added at once, then both removed at once; the lists after each: tanks, group.
+        Dim added, removed As String()()
         Using d As New Dialogs(Sub(frm)
                                    Dim groups = CType(frm, frmMain.frmCreateTankGroups)
                                    groups.btnNewGroup.PerformClick()
                                    Check(groups.lstTankListForGroups, "T1", "T2")
                                    Program.Raise(groups.lblAddTank, "OnClick", EventArgs.Empty)
-                                   Check(groups.lstTanksInGroup, "T2")
+                                   added = {Names(groups.lstTankListForGroups), Names(groups.lstTanksInGroup)}
+                                   Check(groups.lstTanksInGroup, "T1", "T2")
                                    Program.Raise(groups.lblRemoveTank, "OnClick", EventArgs.Empty)
+                                   removed = {Names(groups.lstTankListForGroups), Names(groups.lstTanksInGroup)}
+                                   Check(groups.lstTankListForGroups, "T1")
+                                   Program.Raise(groups.lblAddTank, "OnClick", EventArgs.Empty)
                                    groups.Button1.PerformClick()
                                End Sub,
                                Sub(frm)
@@ -61,12 +71,14 @@ Public Class MenuTests
                                End Sub,
                                Sub(frm)
                                    Dim groups = CType(frm, frmMain.frmCreateTankGroups)
-                                   offered = groups.lstTankListForGroups.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                                   offered = Names(groups.lstTankListForGroups)
                                    groups.btnDeleteGroup.PerformClick()
                                    groups.Button1.PerformClick()
                                End Sub,
                                Dialogs.Click("Yes"))
             f.tsTankGroups.PerformClick()
+            Assert.Equal({({"T3"}), ({"T1", "T2"})}, added)
+            Assert.Equal({({"T1", "T2", "T3"}), New String() {}}, removed)
             Assert.Equal("Wing tanks", f.cbGroups.Text)
             Assert.Equal({"T1"}, f.lstGrTanks.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             Assert.Equal("52 m³ / 0 MT", f.Label3.Text)
