@@ -51,7 +51,7 @@ Public Class MenuTests
         Program.Type(f.dgMain, 1, "SOUNDING [cm]", "200")
         Dim offered As String() = Nothing
         ' Two tanks are added at once, then both removed at once; the lists after each: tanks, group.
-        Dim added, removed As String()()
+        Dim added As String()() = Nothing, removed As String()() = Nothing
         Using d As New Dialogs(Sub(frm)
                                    Dim groups = CType(frm, frmMain.frmCreateTankGroups)
                                    groups.btnNewGroup.PerformClick()
