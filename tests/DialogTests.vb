@@ -47,7 +47,7 @@ Public Class DialogTests
         Assert.Equal({"-1", "0", "1"}, ds.Tables("tblTrim").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
         Assert.Equal({"0,100,104,108", "200,0,0,0"}, ds.Tables("T9").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
 
-        Assert.Equal({"T9"}, f.lstTankList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"T9"}, Program.Names(f.lstTankList))
         f.lstTankList.Items("T9").Checked = True
         Using d As New Dialogs()
             Program.Type(f.dgMain, 0, "Trim [m]", "0.5")
@@ -60,9 +60,7 @@ Public Class DialogTests
 
     <Fact>
     Sub TankNamesEmptyOrTakenAddNothingAndDeleteRemovesTheTank()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1", "T2")
         Using d As New Dialogs(Sub(frm)
                                    Dim tank = CType(frm, frmMain.frmTankSettings)
                                    tank.Button1.PerformClick()
@@ -75,7 +73,7 @@ Public Class DialogTests
             f.tsManual.PerformClick()
             Assert.Equal({"frmTankSettings", "Table named T1 exists.", "Are you sure want to delete T2 tank?" & vbCrLf & vbCrLf & "WARNING! The tank data will be deleted from database permanently!", "Do you want save changes you made?"}, d.Texts)
         End Using
-        Assert.Equal({"T1"}, f.lstTankList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"T1"}, Program.Names(f.lstTankList))
         Dim ds As New DataSet
         ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
         Assert.Equal(3, ds.Tables.Count)

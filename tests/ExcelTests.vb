@@ -3,9 +3,7 @@
 Public Class ExcelTests
 
     Private Shared Function Readings() As frmMain.frmMainForm
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1", "T2")
         f.lstTankList.Items("T1").Checked = True
         Program.Type(f.dgMain, 0, "Trim [m]", "0.5")
         Program.Type(f.dgMain, 0, "SOUNDING [cm]", "104")
@@ -100,9 +98,7 @@ Public Class ExcelTests
 
     <Fact>
     Sub ImportedSoundingTableIsSavedListedAndCalculated()
-        Program.Clean()
-        Program.WriteSettings("T1")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1")
         Using d = Import("Sounding.xlsx", "T5")
             f.tsFromExcel.PerformClick()
         End Using
@@ -120,9 +116,7 @@ Public Class ExcelTests
 
     <Fact>
     Sub ImportAsksTheFirstColumnWhenItIsNeitherAndRefusesATakenName()
-        Program.Clean()
-        Program.WriteSettings("T1")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1")
         Using d = Import("Level.xlsx", "T6", Sub(frm)
                                                   Dim which = CType(frm, frmMain.frmSoundUllage)
                                                   which.rbUllage.Checked = True
@@ -138,7 +132,7 @@ Public Class ExcelTests
         ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
         Assert.Equal("ULLAGE", ds.Tables("T6").Columns(0).ColumnName)
         Assert.Equal(3, ds.Tables("T1").Rows.Count)
-        Assert.Equal({"T1", "T6"}, f.lstTankList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"T1", "T6"}, Program.Names(f.lstTankList))
         Program.CloseMain(f)
     End Sub
 End Class

@@ -12,16 +12,14 @@ Public Class MainFormTests
 
         Program.WriteSettings("T1", "T2")
         f = Program.StartMain()
-        Assert.Equal({"T1", "T2"}, f.lstTankList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"T1", "T2"}, Program.Names(f.lstTankList))
         Assert.EndsWith("MV Test", f.Text)
         Program.CloseMain(f)
     End Sub
 
     <Fact>
     Sub CheckedTanksAddRowsAndComeBackAtNextStart()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1", "T2")
         f.lstTankList.Items("T1").Checked = True
         f.lstTankList.Items("T2").Checked = True
         f.lstTankList.Items("T1").Checked = False
@@ -36,9 +34,7 @@ Public Class MainFormTests
     End Sub
 
     Private Function StartWithT1() As frmMain.frmMainForm
-        Program.Clean()
-        Program.WriteSettings("T1")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1")
         f.lstTankList.Items("T1").Checked = True
         Return f
     End Function
@@ -105,9 +101,7 @@ Public Class MainFormTests
 
     <Fact>
     Sub ToolbarBoxesFillEveryRowAndRecalculate()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1", "T2")
         Assert.Equal({50, 50, 100}, {f.tbTrim, f.tbTemp, f.tbSpecGrav}.Select(Function(b) b.TextBox.Width))
         f.lstTankList.Items("T1").Checked = True
         f.lstTankList.Items("T2").Checked = True
@@ -123,9 +117,7 @@ Public Class MainFormTests
 
     <Fact>
     Sub DeleteKeyRemovesTheTankFromTheSettingsFile()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2", "T3")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1", "T2", "T3")
         f.lstTankList.Items("T3").Checked = True
         Using d As New Dialogs(Dialogs.Click("Yes"), Dialogs.Click("Yes"))
             f.lstTankList.Items("T1").Selected = True
@@ -139,7 +131,7 @@ Public Class MainFormTests
         Assert.False(ds.Tables.Contains("T1"))
         Assert.False(ds.Tables.Contains("T3"))
         Assert.True(ds.Tables.Contains("T2"))
-        Assert.Equal({"T2"}, f.lstTankList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal({"T2"}, Program.Names(f.lstTankList))
         Assert.Equal(0, f.dgMain.Rows.Count)
 
         ' The last tank, checked, leaves the list and the grid too.

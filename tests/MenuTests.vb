@@ -10,9 +10,7 @@ Public Class MenuTests
 
     <Fact>
     Sub SetShipSavesNameAndImoForTheNextTitle()
-        Program.Clean()
-        Program.WriteSettings("T1")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1")
         Using d As New Dialogs(Sub(frm)
                                    Dim ship = CType(frm, frmMain.frmShipSettings)
                                    Type(ship.tbShipName, "MV North")
@@ -28,10 +26,6 @@ Public Class MenuTests
         Program.CloseMain(f)
     End Sub
 
-    Private Shared Function Names(list As ListView) As String()
-        Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
-    End Function
-
     Private Shared Function Check(list As ListView, ParamArray names() As String) As ListView
         For Each name As String In names
             list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Checked = True
@@ -41,9 +35,7 @@ Public Class MenuTests
 
     <Fact>
     Sub TankGroupsAreMadeSavedAndTotalled()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2", "T3")
-        Dim f = Program.StartMain()
+        Dim f = Program.StartOn("T1", "T2", "T3")
         Check(f.lstTankList, "T1", "T2")
         Program.Type(f.dgMain, 0, "Trim [m]", "0")
         Program.Type(f.dgMain, 0, "SOUNDING [cm]", "100")
@@ -57,10 +49,10 @@ Public Class MenuTests
                                    groups.btnNewGroup.PerformClick()
                                    Check(groups.lstTankListForGroups, "T1", "T2")
                                    Program.Raise(groups.lblAddTank, "OnClick", EventArgs.Empty)
-                                   added = {Names(groups.lstTankListForGroups), Names(groups.lstTanksInGroup)}
+                                   added = {Program.Names(groups.lstTankListForGroups), Program.Names(groups.lstTanksInGroup)}
                                    Check(groups.lstTanksInGroup, "T1", "T2")
                                    Program.Raise(groups.lblRemoveTank, "OnClick", EventArgs.Empty)
-                                   removed = {Names(groups.lstTankListForGroups), Names(groups.lstTanksInGroup)}
+                                   removed = {Program.Names(groups.lstTankListForGroups), Program.Names(groups.lstTanksInGroup)}
                                    Check(groups.lstTankListForGroups, "T1")
                                    Program.Raise(groups.lblAddTank, "OnClick", EventArgs.Empty)
                                    groups.Button1.PerformClick()
@@ -71,7 +63,7 @@ Public Class MenuTests
                                End Sub,
                                Sub(frm)
                                    Dim groups = CType(frm, frmMain.frmCreateTankGroups)
-                                   offered = Names(groups.lstTankListForGroups)
+                                   offered = Program.Names(groups.lstTankListForGroups)
                                    groups.btnDeleteGroup.PerformClick()
                                    groups.Button1.PerformClick()
                                End Sub,
@@ -80,7 +72,7 @@ Public Class MenuTests
             Assert.Equal({({"T3"}), ({"T1", "T2"})}, added)
             Assert.Equal({({"T1", "T2", "T3"}), New String() {}}, removed)
             Assert.Equal("Wing tanks", f.cbGroups.Text)
-            Assert.Equal({"T1"}, f.lstGrTanks.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal({"T1"}, Program.Names(f.lstGrTanks))
             Assert.Equal("52 m³ / 0 MT", f.Label3.Text)
             Dim ds As New DataSet
             ds.ReadXml(frmMain.Var.GroupPats)
@@ -105,7 +97,8 @@ Public Class MenuTests
                End Sub
     End Function
 
-    Private Shared Function Readings(f As frmMain.frmMainForm) As frmMain.frmMainForm
+    Private Shared Function Readings() As frmMain.frmMainForm
+        Dim f = Program.StartOn("T1", "T2")
         Check(f.lstTankList, "T1", "T2")
         Program.Type(f.dgMain, 0, "Trim [m]", "0")
         Program.Type(f.dgMain, 0, "SOUNDING [cm]", "100")
@@ -114,11 +107,9 @@ Public Class MenuTests
 
     <Fact>
     Sub SoundingLogNewSaveOpenFilterAndDelete()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
         Dim logFile As String = IO.Path.Combine(Program.Folder, "Dec.log")
         IO.File.Delete(logFile)
-        Dim f = Readings(Program.StartMain())
+        Dim f = Readings()
         Using d As New Dialogs(ChooseFile(logFile, "Save"), Dialogs.Click("OK"), Dialogs.Click("OK"), ChooseFile(logFile, "Open"))
             f.SaveToolStripButton.PerformClick()
             f.SaveToolStripButton.PerformClick()
@@ -145,11 +136,9 @@ Public Class MenuTests
 
     <Fact>
     Sub ClosingWithUnsavedReadingsSavesInTheLogInUseOrStays()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
         Dim logFile As String = IO.Path.Combine(Program.Folder, "Close.log")
         IO.File.Delete(logFile)
-        Dim f = Readings(Program.StartMain())
+        Dim f = Readings()
         Using d As New Dialogs(ChooseFile(logFile, "Save"), Dialogs.Click("Cancel"), Dialogs.Click("Yes"), Dialogs.Click("OK"))
             f.NewToolStripButton.PerformClick()
             f.Close()
@@ -165,9 +154,7 @@ Public Class MenuTests
 
     <Fact>
     Sub PrintPreviewAndLocationLinkOpen()
-        Program.Clean()
-        Program.WriteSettings("T1", "T2")
-        Dim f = Readings(Program.StartMain())
+        Dim f = Readings()
         Dim pages As Integer = 0
         AddHandler f.PrintDocument1.PrintPage, Sub() pages += 1
         Using d As New Dialogs(Sub(frm)

@@ -64,6 +64,18 @@ Friend Module Program
         Return f
     End Function
 
+    ''' <summary>A first start on a settings file holding these tanks.</summary>
+    Function StartOn(ParamArray tanks() As String) As frmMain.frmMainForm
+        Clean()
+        WriteSettings(tanks)
+        Return StartMain()
+    End Function
+
+    ''' <summary>The texts of a list's items, in their order.</summary>
+    Function Names(list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
     ''' <summary>Calls a control's protected On... method, as a user's action would.</summary>
     Sub Raise(target As Object, method As String, args As EventArgs)
         target.GetType.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(target, {args})
