@@ -69,17 +69,19 @@ Public Class frmMainForm
         Call SelectTable(0)
         Call ArrangeDGmain()
         ' An existing groups file is read as is. Otherwise an empty one with schema is written
-        ' first, so the read below finds a file.
+        ' first, so the read below finds a file, and its table is taken out again: reading a
+        ' schema whose table the data set already holds throws.
         If IO.File.Exists(Var.GroupPats) Then
             Var.dsGroups.Clear()
         Else
             Dim tblGroup As DataTable = MakeDataTable("tblTanksGroups", New String() {"GroupName", "Tanks", "Spare1", "Spare2", "Spare3"}, "System.String", False)
             Var.dsGroups.Tables.Add(tblGroup)
             Var.dsGroups.WriteXml(Var.GroupPats, XmlWriteMode.WriteSchema)
+            Var.dsGroups.Tables.Remove(tblGroup)
         End If
-        Dim myFileStream As New FileStream(Var.GroupPats, FileMode.Open)
-        Var.dsGroups.ReadXml(myFileStream, XmlReadMode.ReadSchema)
-        myFileStream.Close()
+        Using myFileStream As New FileStream(Var.GroupPats, FileMode.Open)
+            Var.dsGroups.ReadXml(myFileStream, XmlReadMode.ReadSchema)
+        End Using
         Var.dsGroups.AcceptChanges()
         Var.dvGroups = Var.dsGroups.Tables(0).DefaultView
         Call Set1_cbGroups()
@@ -150,7 +152,11 @@ Public Class frmMainForm
                 For iRow = 0 To dgMain.Rows.Count - 1
                     If dgMain.Rows(iRow).Cells(0).Value = e.Item.Text Then
                         ' The bound row is deleted: under Mono, Rows.RemoveAt leaves it in tblMeasure.
+                        ' Meanwhile CellEnter is not handled: Mono moves the current cell while the grid
+                        ' still holds the row, onto a grid row whose data is gone.
+                        RemoveHandler dgMain.CellEnter, AddressOf dgMain_CellEnter
                         dvMain(iRow).Delete()
+                        AddHandler dgMain.CellEnter, AddressOf dgMain_CellEnter
                         Exit Sub
                     End If
                 Next
@@ -244,12 +250,14 @@ Public Class frmMainForm
     Private Sub dgMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgMain.KeyDown
         If e.KeyCode = Keys.Delete Then
             With dgMain
-                For i As Integer = 0 To .SelectedCells.Count - 1
-                    If .SelectedCells(i).OwningColumn.Name = "Tank Name" Then
+                ' A copy is walked, since deleting a tank takes its row out of the grid and the
+                ' selection; the other cells of a row taken out are passed over.
+                For Each cell As DataGridViewCell In New ArrayList(.SelectedCells)
+                    If cell.DataGridView IsNot Nothing AndAlso cell.OwningColumn.Name = "Tank Name" Then
                         ' Confirming removes the tank's calibration table and rewrites the
                         ' settings file at once.
-                        If MsgBox("Are you sure want to delete " + dgMain.SelectedCells(0).Value + " tank?" + vbNewLine + vbNewLine + "WARNING! The tank data will be deleted from database permanently!", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
-                            dsSett.Tables.Remove(dgMain.SelectedCells(0).Value)
+                        If MsgBox("Are you sure want to delete " + cell.Value + " tank?" + vbNewLine + vbNewLine + "WARNING! The tank data will be deleted from database permanently!", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
+                            dsSett.Tables.Remove(cell.Value)
                             Call SetTankList()
                             dsSett.WriteXml(FullPath, XmlWriteMode.WriteSchema)
                         End If
@@ -735,6 +743,7 @@ Public Class frmMainForm
         e.Graphics.DrawString("Sounding Report  " & Format(Now(), "dd MMM yyyy  HH:mm"), f, Brushes.Blue, rect, strf)
         ' bitmap is built by PrintToolStripButton_Click before the preview opens.
         e.Graphics.DrawImage(bitmap, 0, 0)
+        f.Dispose()
 
     End Sub
 
@@ -760,6 +769,7 @@ Public Class frmMainForm
         Next
 
         ' The 40 and 80 px margins leave room for the title drawn in PrintPage.
+        If bitmap IsNot Nothing Then bitmap.Dispose()
         bitmap = New Bitmap(Me.dgMain.Width + 40, Me.dgMain.Height + 80)
 
         Me.dgMain.DrawToBitmap(bitmap, New Rectangle(40, 80, Me.dgMain.Width, Me.dgMain.Height))
@@ -880,9 +890,9 @@ Public Class frmMainForm
     Function SaveInLog() As Boolean
         Try
             Dim ds As New DataSet
-            Dim myFileStream As New FileStream(My.Settings.LogFileName, FileMode.Open)
-            ds.ReadXml(myFileStream, XmlReadMode.ReadSchema)
-            myFileStream.Close()
+            Using myFileStream As New FileStream(My.Settings.LogFileName, FileMode.Open)
+                ds.ReadXml(myFileStream, XmlReadMode.ReadSchema)
+            End Using
             ds.AcceptChanges()
 
             Dim table As New DataTable
@@ -978,14 +988,17 @@ Public Class frmMainForm
 
         If MsgBox(helpString, MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Tank calculator...") = MsgBoxResult.Ok Then
             Try
-                ' If the first executable cannot be started, the second is tried.
+                ' If the first executable cannot be started, the second is tried; if neither
+                ' can, the error is shown.
                 Dim p As Process = Process.Start("Acrobat.exe", "Readme.pdf")
                 p.CloseMainWindow()
             Catch ex As SystemException
-                Dim p As Process = Process.Start("AcroRD32.exe", "Readme.pdf")
-                p.CloseMainWindow()
-            Catch iex As Exception
-                MsgBox(iex.ToString, MsgBoxStyle.Critical)
+                Try
+                    Dim p As Process = Process.Start("AcroRD32.exe", "Readme.pdf")
+                    p.CloseMainWindow()
+                Catch iex As Exception
+                    MsgBox(iex.ToString, MsgBoxStyle.Critical)
+                End Try
             End Try
         End If
     End Sub

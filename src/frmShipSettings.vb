@@ -1,12 +1,14 @@
 Public Class frmShipSettings
 
     ''' <summary>
-    ''' Clearing detaches both text boxes from the shared settings table.
+    ''' Clearing detaches both text boxes from the shared settings table; an edit not saved, as on
+    ''' Cancel, is taken back out of it.
     ''' </summary>
     Private Sub frmShipSettings_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Release the Binding
         tbShipName.DataBindings.Clear()
         tbIMO.DataBindings.Clear()
+        dvShipSett.Table.RejectChanges()
 
     End Sub
 

@@ -17,9 +17,9 @@ Public Class frmSoundLog
     End Sub
 
     Private Sub frmSoundLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim fs As New System.IO.FileStream(LogFileName, IO.FileMode.Open)
-        ds.ReadXml(fs, XmlReadMode.ReadSchema)
-        fs.Close()
+        Using fs As New System.IO.FileStream(LogFileName, IO.FileMode.Open)
+            ds.ReadXml(fs, XmlReadMode.ReadSchema)
+        End Using
         ds.AcceptChanges()
 
         Me.Text = IO.Path.GetFileName(LogFileName)

@@ -37,6 +37,8 @@ Public Class frmTankSettings
     'his datasource to settings controls on form 
     OpenShipSettings()
     cbTankList_SelectedIndexChanged(sender, e)
+    ' What was added or deleted is now on disk, so closing has nothing left to ask about
+    saved = True
   End Sub
 
   ''' <remarks>Initially form is loaded with settings file stored on disk</remarks>
@@ -96,6 +98,8 @@ Public Class frmTankSettings
     End If
     ' Create a new table for the new tank
     Dim NewTableForNewTank As DataTable = MakeTankTable(tbTankName.Text, dvTrimSett)
+    ' Nothing comes back after MakeTankTable has shown its error: no tank is added
+    If NewTableForNewTank Is Nothing Then Exit Sub
     ' Add table
     dsSett.Tables.Add(NewTableForNewTank)
     'Accept changes
@@ -144,7 +148,8 @@ Public Class frmTankSettings
   ''' <remarks>Delete current tank table from dataset, combobox and reset reference for datagridview</remarks>
   Private Sub cbTankList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cbTankList.KeyDown
     ' If user hit key Delete the current tank table is deleted from dataset
-    If e.KeyCode = Keys.Delete Then
+    ' With no tank selected (an empty list) there is nothing to delete
+    If e.KeyCode = Keys.Delete AndAlso cbTankList.SelectedIndex >= 0 Then
       ' Check if the delete is intentioned
       If MsgBox("Are you sure want to delete " & cbTankList.SelectedItem & " tank?" & vbCrLf & vbCrLf & _
                 "WARNING! The tank data will be deleted from database permanently!" _

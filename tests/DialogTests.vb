@@ -9,6 +9,8 @@ Public Class DialogTests
         Using d As New Dialogs(Dialogs.Click("OK"),
                                Sub(frm)
                                    Dim tank = CType(frm, frmMain.frmTankSettings)
+                                   ' Delete on the empty tank list asks nothing.
+                                   Program.Raise(tank.cbTankList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                                    tank.tbTankName.Text = "T9"
                                    tank.rbUllage.Checked = True
                                    tank.Button1.PerformClick()
@@ -40,7 +42,8 @@ Public Class DialogTests
                                End Sub,
                                Dialogs.Click("No"))
             f.tsManual.PerformClick()
-            Assert.Equal({"Missing tank table. Enter the name of the first tank.", "frmTankSettings", "Trim information is missing.", "Set Trims...", "Do you want save changes you made?"}, d.Texts)
+            ' Closing after the last Save asks nothing.
+            Assert.Equal({"Missing tank table. Enter the name of the first tank.", "frmTankSettings", "Trim information is missing.", "Set Trims..."}, d.Texts)
         End Using
         Dim ds As New DataSet
         ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
@@ -59,22 +62,31 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Sub TankNamesEmptyOrTakenAddNothingAndDeleteRemovesTheTank()
-        Dim f = Program.StartOn("T1", "T2")
+    Sub TankNamesEmptyOrTakenOrTrimsTwiceAddNothingAndDeleteRemovesTheTank()
+        Program.Clean()
+        Program.WriteSettings("T1", "T2")
+        ' Trim 1 listed twice, as the trims dialog lets it be saved.
+        Dim ds As New DataSet
+        ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
+        ds.Tables("tblTrim").Rows.Add("1")
+        ds.WriteXml(frmMain.mdlOpenSettings.FullPath, XmlWriteMode.WriteSchema)
+        Dim f = Program.StartMain()
         Using d As New Dialogs(Sub(frm)
                                    Dim tank = CType(frm, frmMain.frmTankSettings)
                                    tank.Button1.PerformClick()
                                    tank.tbTankName.Text = "T1"
                                    tank.Button1.PerformClick()
+                                   tank.tbTankName.Text = "T5"
+                                   tank.Button1.PerformClick()
                                    tank.cbTankList.SelectedItem = "T2"
                                    Program.Raise(tank.cbTankList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                                    tank.Close()
-                               End Sub, Dialogs.Click("OK"), Dialogs.Click("Yes"), Dialogs.Click("Yes"))
+                               End Sub, Dialogs.Click("OK"), Dialogs.Click("OK"), Dialogs.Click("Yes"), Dialogs.Click("Yes"))
             f.tsManual.PerformClick()
-            Assert.Equal({"frmTankSettings", "Table named T1 exists.", "Are you sure want to delete T2 tank?" & vbCrLf & vbCrLf & "WARNING! The tank data will be deleted from database permanently!", "Do you want save changes you made?"}, d.Texts)
+            Assert.Equal({"frmTankSettings", "Table named T1 exists.", "A column named '1' already belongs to this DataTable.", "Are you sure want to delete T2 tank?" & vbCrLf & vbCrLf & "WARNING! The tank data will be deleted from database permanently!", "Do you want save changes you made?"}, d.Texts)
         End Using
         Assert.Equal({"T1"}, Program.Names(f.lstTankList))
-        Dim ds As New DataSet
+        ds = New DataSet
         ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
         Assert.Equal(3, ds.Tables.Count)
         Program.CloseMain(f)
@@ -101,16 +113,21 @@ Public Class DialogTests
     End Function
 
     <Fact>
-    Sub HelpShowsTheAboutTextThenOpensReadmeInTheAcrobatStandIn()
+    Sub HelpShowsAnErrorWithNoReaderThenTheAboutTextAndOpensReadmeInTheAcrobatStandIn()
         Program.Clean()
         Dim trace As String = IO.Path.Combine(IO.Path.GetTempPath(), "acrobat-stand-in.log")
         IO.File.Delete(trace)
         Dim stubs As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs"))
-        Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         ' As the start command does: Mono's CloseMainWindow sends SIGTERM, which the stand-in inherits ignored.
         Dim before As IntPtr = signal(15, New IntPtr(1))
         Dim f = Program.StartMain()
+        ' With neither reader on PATH, the error is shown.
+        Using d As New Dialogs(Dialogs.Click("OK"), Dialogs.Click("OK"))
+            f.HelpToolStripButton.PerformClick()
+            Assert.StartsWith("System.ComponentModel.Win32Exception", d.Texts.Last)
+        End Using
+        Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
         Using d As New Dialogs(Dialogs.Click("OK"))
             f.HelpToolStripButton.PerformClick()
             Assert.StartsWith("Tank Calculator by Sample Author." & vbCrLf & "             Sample Town" & vbCrLf & "                 ver: 1.0.0", d.Texts.Single())

@@ -7,6 +7,7 @@ Friend Class Dialogs
     Private ReadOnly answers As New Queue(Of Action(Of Form))
     Private ReadOnly seen As New List(Of Form)
     Public ReadOnly Texts As New List(Of String)
+    Private failure As Exception
     Private WithEvents timer As New Timer With {.Interval = 30}
 
     Sub New(ParamArray actions() As Action(Of Form))
@@ -27,7 +28,15 @@ Friend Class Dialogs
                 Texts.Add(If(field Is Nothing, frm.Text, CStr(field.GetValue(frm))))
                 ' An answer runs after the tick, so that the timer can answer a dialog the answer opens.
                 Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(x) x.Close())
-                frm.BeginInvoke(answer, frm)
+                ' An answer that throws closes its dialog, so the test fails at Dispose instead of hanging.
+                frm.BeginInvoke(New MethodInvoker(Sub()
+                                                      Try
+                                                          answer(frm)
+                                                      Catch ex As Exception
+                                                          failure = If(failure, ex)
+                                                          frm.Close()
+                                                      End Try
+                                                  End Sub))
                 Exit For
             End If
         Next
@@ -49,5 +58,6 @@ Friend Class Dialogs
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
+        If failure IsNot Nothing Then Throw New InvalidOperationException("A dialog's answer failed.", failure)
     End Sub
 End Class

@@ -117,27 +117,34 @@ Public Class MainFormTests
 
     <Fact>
     Sub DeleteKeyRemovesTheTankFromTheSettingsFile()
-        Dim f = Program.StartOn("T1", "T2", "T3")
-        f.lstTankList.Items("T3").Checked = True
-        Using d As New Dialogs(Dialogs.Click("Yes"), Dialogs.Click("Yes"))
+        Dim f = Program.StartOn("T1", "T2", "T3", "T4", "T5")
+        For Each name As String In {"T2", "T3", "T4"}
+            f.lstTankList.Items(name).Checked = True
+        Next
+        Using d As New Dialogs(Dialogs.Click("Yes"), Dialogs.Click("Yes"), Dialogs.Click("Yes"), Dialogs.Click("Yes"))
             f.lstTankList.Items("T1").Selected = True
             Program.Raise(f.lstTankList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
 
+            ' A reading cell first, then two names: each tank is asked about by its own cell.
+            f.dgMain.CurrentCell = f.dgMain.Rows(0).Cells("Trim [m]")
+            f.dgMain.Rows(0).Cells("Tank Name").Selected = True
+            f.dgMain.Rows(1).Cells("Tank Name").Selected = True
+            Program.Raise(f.dgMain, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            ' The name of the first of two rows.
+            f.lstTankList.Items("T5").Checked = True
             f.dgMain.CurrentCell = f.dgMain.Rows(0).Cells("Tank Name")
             Program.Raise(f.dgMain, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.Equal({"T1", "T2", "T3", "T4"}, d.Texts.Select(Function(t) t.Split(" "c)(6)))
         End Using
         Dim ds As New DataSet
         ds.ReadXml(frmMain.mdlOpenSettings.FullPath, XmlReadMode.ReadSchema)
-        Assert.False(ds.Tables.Contains("T1"))
-        Assert.False(ds.Tables.Contains("T3"))
-        Assert.True(ds.Tables.Contains("T2"))
-        Assert.Equal({"T2"}, Program.Names(f.lstTankList))
-        Assert.Equal(0, f.dgMain.Rows.Count)
+        Assert.Equal({"tblShip", "tblTrim", "T5"}, ds.Tables.Cast(Of DataTable).Select(Function(t) t.TableName))
+        Assert.Equal({"T5"}, Program.Names(f.lstTankList))
+        Assert.Equal(1, f.dgMain.Rows.Count)
 
         ' The last tank, checked, leaves the list and the grid too.
-        f.lstTankList.Items("T2").Checked = True
         Using d As New Dialogs(Dialogs.Click("Yes"))
-            f.lstTankList.Items("T2").Selected = True
+            f.lstTankList.Items("T5").Selected = True
             Program.Raise(f.lstTankList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
         End Using
         Assert.Equal(0, f.lstTankList.Items.Count)

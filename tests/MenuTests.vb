@@ -11,14 +11,24 @@ Public Class MenuTests
     <Fact>
     Sub SetShipSavesNameAndImoForTheNextTitle()
         Dim f = Program.StartOn("T1")
+        Dim shown As String = Nothing
+        ' An edit cancelled first is not there when the dialog opens again.
         Using d As New Dialogs(Sub(frm)
                                    Dim ship = CType(frm, frmMain.frmShipSettings)
+                                   Type(ship.tbShipName, "MV Cancelled")
+                                   ship.btnCancel.PerformClick()
+                               End Sub,
+                               Sub(frm)
+                                   Dim ship = CType(frm, frmMain.frmShipSettings)
+                                   shown = ship.tbShipName.Text
                                    Type(ship.tbShipName, "MV North")
                                    Type(ship.tbIMO, "9876543")
                                    ship.btnSave.PerformClick()
                                End Sub)
             f.tsShip.PerformClick()
+            f.tsShip.PerformClick()
         End Using
+        Assert.Equal("MV Test", shown)
         Program.CloseMain(f)
         Assert.Contains("9876543", IO.File.ReadAllText(frmMain.mdlOpenSettings.FullPath))
         f = Program.StartMain()
