@@ -81,10 +81,10 @@ Partial Class frmMainForm
         Me.clmUllage = New System.Data.DataColumn()
         Me.clmTrim = New System.Data.DataColumn()
         Me.clmVolume = New System.Data.DataColumn()
+        Me.clmFilled = New System.Data.DataColumn()
         Me.clmTemp = New System.Data.DataColumn()
         Me.clmSpecGravity = New System.Data.DataColumn()
         Me.clmMetricTone = New System.Data.DataColumn()
-        Me.DataColumn1 = New System.Data.DataColumn()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
         Me.PrintPreviewDialog1 = New System.Windows.Forms.PrintPreviewDialog()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
@@ -599,7 +599,7 @@ Partial Class frmMainForm
         '
         'tblMeasure
         '
-        Me.tblMeasure.Columns.AddRange(New System.Data.DataColumn() {Me.clmTankName, Me.clmSound, Me.clmUllage, Me.clmTrim, Me.clmVolume, Me.clmTemp, Me.clmSpecGravity, Me.clmMetricTone, Me.DataColumn1})
+        Me.tblMeasure.Columns.AddRange(New System.Data.DataColumn() {Me.clmTankName, Me.clmSound, Me.clmUllage, Me.clmTrim, Me.clmVolume, Me.clmFilled, Me.clmTemp, Me.clmSpecGravity, Me.clmMetricTone})
         Me.tblMeasure.TableName = "tblMeasure"
         '
         'clmTankName
@@ -627,24 +627,24 @@ Partial Class frmMainForm
         Me.clmVolume.Caption = "Volume [m³]"
         Me.clmVolume.ColumnName = "Volume [m³]"
         '
+        'clmFilled
+        '
+        Me.clmFilled.Caption = "Filled [%]"
+        Me.clmFilled.ColumnName = "Filled [%]"
+        '
         'clmTemp
         '
-        Me.clmTemp.Caption = "Filled [%]"
-        Me.clmTemp.ColumnName = "Filled [%]"
+        Me.clmTemp.Caption = "Temp [°C]"
+        Me.clmTemp.ColumnName = "Temp [°C]"
         '
         'clmSpecGravity
         '
-        Me.clmSpecGravity.Caption = "Temp [°C]"
-        Me.clmSpecGravity.ColumnName = "Temp [°C]"
+        Me.clmSpecGravity.Caption = "Spec. Gravity (15)"
+        Me.clmSpecGravity.ColumnName = "Spec. Gravity (15)"
         '
         'clmMetricTone
         '
-        Me.clmMetricTone.Caption = "Spec. Gravity (15)"
-        Me.clmMetricTone.ColumnName = "Spec. Gravity (15)"
-        '
-        'DataColumn1
-        '
-        Me.DataColumn1.ColumnName = "Metric Tone"
+        Me.clmMetricTone.ColumnName = "Metric Tone"
         '
         'PrintPreviewDialog1
         '
@@ -736,9 +736,9 @@ Partial Class frmMainForm
     Friend WithEvents clmUllage As System.Data.DataColumn
     Friend WithEvents clmTrim As System.Data.DataColumn
     Friend WithEvents clmVolume As System.Data.DataColumn
+    Friend WithEvents clmFilled As System.Data.DataColumn
     Friend WithEvents clmTemp As System.Data.DataColumn
     Friend WithEvents clmSpecGravity As System.Data.DataColumn
-    Friend WithEvents clmMetricTone As System.Data.DataColumn
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
     Friend WithEvents lblTankName As System.Windows.Forms.Label
@@ -760,7 +760,7 @@ Partial Class frmMainForm
     Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents tbSpecGrav As System.Windows.Forms.ToolStripTextBox
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DataColumn1 As System.Data.DataColumn
+    Friend WithEvents clmMetricTone As System.Data.DataColumn
     Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents tbTemp As System.Windows.Forms.ToolStripTextBox
     Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer

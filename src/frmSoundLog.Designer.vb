@@ -46,7 +46,7 @@ Partial Class frmSoundLog
         Me.clmVolume = New System.Data.DataColumn()
         Me.clmTemp = New System.Data.DataColumn()
         Me.clmSpecGrav = New System.Data.DataColumn()
-        Me.clmMetricTine = New System.Data.DataColumn()
+        Me.clmMetricTone = New System.Data.DataColumn()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SplitContainer1.Panel1.SuspendLayout()
         Me.SplitContainer1.Panel2.SuspendLayout()
@@ -203,7 +203,7 @@ Partial Class frmSoundLog
         '
         'tblLog
         '
-        Me.tblLog.Columns.AddRange(New System.Data.DataColumn() {Me.clmDate, Me.clmTank, Me.clmSound, Me.clmUllage, Me.clmTrim, Me.clmVolume, Me.clmTemp, Me.clmSpecGrav, Me.clmMetricTine})
+        Me.tblLog.Columns.AddRange(New System.Data.DataColumn() {Me.clmDate, Me.clmTank, Me.clmSound, Me.clmUllage, Me.clmTrim, Me.clmVolume, Me.clmTemp, Me.clmSpecGrav, Me.clmMetricTone})
         Me.tblLog.TableName = "tblLog"
         '
         'clmDate
@@ -250,10 +250,10 @@ Partial Class frmSoundLog
         Me.clmSpecGrav.Caption = "Spec. Gravity (15)"
         Me.clmSpecGrav.ColumnName = "Spec. Gravity (15)"
         '
-        'clmMetricTine
+        'clmMetricTone
         '
-        Me.clmMetricTine.Caption = "Metric Tone"
-        Me.clmMetricTine.ColumnName = "Metric Tone"
+        Me.clmMetricTone.Caption = "Metric Tone"
+        Me.clmMetricTone.ColumnName = "Metric Tone"
         '
         'frmSoundLog
         '
@@ -297,7 +297,7 @@ Partial Class frmSoundLog
     Friend WithEvents tsCopy As System.Windows.Forms.ToolStripButton
     Friend WithEvents clmTemp As System.Data.DataColumn
     Friend WithEvents clmSpecGrav As System.Data.DataColumn
-    Friend WithEvents clmMetricTine As System.Data.DataColumn
+    Friend WithEvents clmMetricTone As System.Data.DataColumn
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cbByTank As System.Windows.Forms.ComboBox
