@@ -3,7 +3,7 @@
 ''' imported tank table.
 ''' </summary>
 Module Var
-    Public GroupPats As String = Application.StartupPath & "\TankGroups.xml"
+    Public GroupPath As String = Application.StartupPath & "\TankGroups.xml"
     Public dsGroups As New DataSet
     Public dvGroups As DataView
     Public LogFileName As String = ""

@@ -119,7 +119,7 @@ Public Class frmCreateTankGroups
         End If
         ' This commit and rewrite happen even when the name was empty or the box was cancelled.
         dsGroups.AcceptChanges()
-        dsGroups.WriteXml(GroupPats, System.Data.XmlWriteMode.WriteSchema)
+        dsGroups.WriteXml(GroupPath, System.Data.XmlWriteMode.WriteSchema)
     End Sub
 
     Private Sub btnDeleteGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteGroup.Click
@@ -161,7 +161,7 @@ Public Class frmCreateTankGroups
             dsGroups.Clear()
         End If
         dsGroups.AcceptChanges()
-        dsGroups.WriteXml(GroupPats, System.Data.XmlWriteMode.WriteSchema)
+        dsGroups.WriteXml(GroupPath, System.Data.XmlWriteMode.WriteSchema)
     End Sub
     Private Sub SaveGroup()
         ' With no group selected, moved tanks stay only in the lists and nothing is written.
@@ -190,7 +190,7 @@ Public Class frmCreateTankGroups
         If liRow > -1 Then
             dvGroups(liRow)("Tanks") = lsList
             dsGroups.AcceptChanges()
-            dsGroups.WriteXml(GroupPats, System.Data.XmlWriteMode.WriteSchema)
+            dsGroups.WriteXml(GroupPath, System.Data.XmlWriteMode.WriteSchema)
         End If
     End Sub
 

@@ -71,15 +71,15 @@ Public Class frmMainForm
         ' An existing groups file is read as is. Otherwise an empty one with schema is written
         ' first, so the read below finds a file, and its table is taken out again: reading a
         ' schema whose table the data set already holds throws.
-        If IO.File.Exists(Var.GroupPats) Then
+        If IO.File.Exists(Var.GroupPath) Then
             Var.dsGroups.Clear()
         Else
             Dim tblGroup As DataTable = MakeDataTable("tblTanksGroups", New String() {"GroupName", "Tanks", "Spare1", "Spare2", "Spare3"}, "System.String", False)
             Var.dsGroups.Tables.Add(tblGroup)
-            Var.dsGroups.WriteXml(Var.GroupPats, XmlWriteMode.WriteSchema)
+            Var.dsGroups.WriteXml(Var.GroupPath, XmlWriteMode.WriteSchema)
             Var.dsGroups.Tables.Remove(tblGroup)
         End If
-        Using myFileStream As New FileStream(Var.GroupPats, FileMode.Open)
+        Using myFileStream As New FileStream(Var.GroupPath, FileMode.Open)
             Var.dsGroups.ReadXml(myFileStream, XmlReadMode.ReadSchema)
         End Using
         Var.dsGroups.AcceptChanges()

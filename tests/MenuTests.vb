@@ -85,7 +85,7 @@ Public Class MenuTests
             Assert.Equal({"T1"}, Program.Names(f.lstGrTanks))
             Assert.Equal("52 m³ / 0 MT", f.Label3.Text)
             Dim ds As New DataSet
-            ds.ReadXml(frmMain.Var.GroupPats)
+            ds.ReadXml(frmMain.Var.GroupPath)
             Assert.Equal("T1", ds.Tables(0).Rows(0)("Tanks"))
 
             ' A right click on the group's tanks opens the editor again, offering only ungrouped tanks.
@@ -93,7 +93,7 @@ Public Class MenuTests
             Assert.Equal({"T2", "T3"}, offered)
             Assert.Equal(0, f.cbGroups.Items.Count)
             ds = New DataSet
-            ds.ReadXml(frmMain.Var.GroupPats)
+            ds.ReadXml(frmMain.Var.GroupPath)
             Assert.Equal(0, ds.Tables(0).Rows.Count)
         End Using
         Program.CloseMain(f)

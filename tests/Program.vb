@@ -37,9 +37,9 @@ Friend Module Program
     Sub Clean()
         IO.Directory.CreateDirectory(Folder)
         frmMain.mdlOpenSettings.FullPath = IO.Path.Combine(Folder, "TankSettings.xml")
-        frmMain.Var.GroupPats = IO.Path.Combine(Folder, "TankGroups.xml")
+        frmMain.Var.GroupPath = IO.Path.Combine(Folder, "TankGroups.xml")
         IO.File.Delete(frmMain.mdlOpenSettings.FullPath)
-        IO.File.Delete(frmMain.Var.GroupPats)
+        IO.File.Delete(frmMain.Var.GroupPath)
         frmMain.My.Settings.StartUP = ""
         frmMain.My.Settings.LogFileName = ""
         ' Each test starts with new dialogs, as a new start of the program does.
