@@ -84,7 +84,7 @@ Public Class frmMainForm
         End Using
         Var.dsGroups.AcceptChanges()
         Var.dvGroups = Var.dsGroups.Tables(0).DefaultView
-        Call Set1_cbGroups()
+        Call SetGroupsCombo()
 
     End Sub
 
@@ -1057,7 +1057,7 @@ Public Class frmMainForm
     ''' Blank group names are skipped. Selecting the first item fires SelectedIndexChanged, which
     ''' fills the group tank list and total.
     ''' </summary>
-    Sub Set1_cbGroups()
+    Sub SetGroupsCombo()
         cbGroups.Items.Clear()
 
         For iRow As Integer = 0 To Var.dvGroups.Count - 1
@@ -1093,7 +1093,7 @@ Public Class frmMainForm
         Next
 
         frmCreateTankGroups.ShowDialog()
-        Call Set1_cbGroups()
+        Call SetGroupsCombo()
 
 
 

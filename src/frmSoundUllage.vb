@@ -3,7 +3,7 @@ Public Class frmSoundUllage
     ''' <summary>
     ''' Matches rbSound being checked by default, so the name is set even if the user never clicks.
     ''' </summary>
-    Private Sub frmSoundUllagevb_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSoundUllage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Сделали что бы в памяти лежал SOUNDING как имя первого (нулевого) столбца
         FirstColName = "SOUNDING"
     End Sub
