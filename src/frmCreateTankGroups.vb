@@ -29,10 +29,10 @@ Public Class frmCreateTankGroups
         If cbGroupsName.SelectedIndex < 0 Then Exit Sub
         Dim lsTanks As String = ""
         Dim lsTanksArr() As String
-        Dim lsGroupNAme As String = cbGroupsName.Items(cbGroupsName.SelectedIndex)
+        Dim lsGroupName As String = cbGroupsName.Items(cbGroupsName.SelectedIndex)
 
         For ihGroupsCount As Integer = 0 To dvGroups.Count - 1
-            If dvGroups(ihGroupsCount)("GroupName") = lsGroupNAme Then
+            If dvGroups(ihGroupsCount)("GroupName") = lsGroupName Then
                 ' A new group has no Tanks value, so lsTanks stays "" and Split yields one empty
                 ' entry, skipped below.
                 If Not IsDBNull(dvGroups(ihGroupsCount)("Tanks")) Then
@@ -174,13 +174,13 @@ Public Class frmCreateTankGroups
         Dim liRow As Integer = -1
         Dim lsList As String
 
-        For ihWrgCnt = 0 To dvGroups.Count - 1
-            If dvGroups(ihWrgCnt)("GroupName") = lsgroupName Then
-                For ihConunt = 0 To lstTanksInGroup.Items.Count - 1
+        For ihGroupsCount = 0 To dvGroups.Count - 1
+            If dvGroups(ihGroupsCount)("GroupName") = lsgroupName Then
+                For ihCount = 0 To lstTanksInGroup.Items.Count - 1
                     ReDim Preserve lsTanks(UBound(lsTanks) + 1)
-                    lsTanks(UBound(lsTanks)) = lstTanksInGroup.Items(ihConunt).Text
+                    lsTanks(UBound(lsTanks)) = lstTanksInGroup.Items(ihCount).Text
                 Next
-                liRow = ihWrgCnt
+                liRow = ihGroupsCount
                 Exit For
             End If
         Next

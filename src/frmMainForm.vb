@@ -495,14 +495,14 @@ Public Class frmMainForm
                 trimarr.SetValue(CDbl(dv.Table.Columns(Ind).ColumnName), Ind - 1)
             Next
 
-            Dim reverseTrima As Boolean = False
+            Dim reverseTrim As Boolean = False
 
             ' This needs at least two trim columns; with fewer the index throws into the catch.
-            If trimarr(0) > trimarr(1) Then reverseTrima = True
+            If trimarr(0) > trimarr(1) Then reverseTrim = True
 
             Array.Sort(trimarr)
 
-            Dim trimIndex() As Integer = FindMyObject(trimarr, CDbl(trim), 1, reverseTrima)
+            Dim trimIndex() As Integer = FindMyObject(trimarr, CDbl(trim), 1, reverseTrim)
             Dim xLess As Double = dv.Table.Columns(trimIndex(0)).ColumnName
             Dim xMore As Double = dv.Table.Columns(trimIndex(1)).ColumnName
 
@@ -596,14 +596,14 @@ Public Class frmMainForm
 
                 Dim minTrimIndex As Double
                 Dim maxTrimIndex As Double
-                Dim volumeOdmaxValue As Double
-                Dim volumeOdminValue As Double
+                Dim volumeOfMaxValue As Double
+                Dim volumeOfMinValue As Double
 
                 For jCol = 1 To .Table.Columns.Count - 1
                     If trim >= .Table.Columns(jCol).ColumnName Then
                         minTrimIndex = .Table.Columns(jCol).ColumnName
-                        If Not IsDBNull(.Item(maxIndexRow).Item(jCol)) Then volumeOdmaxValue = .Item(maxIndexRow).Item(jCol)
-                        If Not IsDBNull(.Item(minIndexRow).Item(jCol)) Then volumeOdminValue = .Item(minIndexRow).Item(jCol)
+                        If Not IsDBNull(.Item(maxIndexRow).Item(jCol)) Then volumeOfMaxValue = .Item(maxIndexRow).Item(jCol)
+                        If Not IsDBNull(.Item(minIndexRow).Item(jCol)) Then volumeOfMinValue = .Item(minIndexRow).Item(jCol)
                     Else
                         Exit For
                     End If
@@ -621,7 +621,7 @@ Public Class frmMainForm
                     End If
                 Next
 
-                Dim volumeAtSound1 As Double = GetValue(maxSoundIndex, minSoundIndex, volumeOdmaxValue, volumeOdminValue, soundMeas)
+                Dim volumeAtSound1 As Double = GetValue(maxSoundIndex, minSoundIndex, volumeOfMaxValue, volumeOfMinValue, soundMeas)
                 Dim volumeAtSound2 As Double = GetValue(maxSoundIndex, minSoundIndex, maxTrimValue, minTrimValue, soundMeas)
 
                 Dim result As Double = GetValue(minTrimIndex, maxTrimIndex, volumeAtSound1, volumeAtSound2, trim)
@@ -659,8 +659,8 @@ Public Class frmMainForm
     Function GetMT(ByVal Volume As Object, ByVal Temperature As Object, ByVal SG15 As Object) As String
 
         Try
-            Dim V20 As Object = Volume * (SG15 - ((Temperature - 15) * 0.0007))
-            Return Math.Round(V20, 3)
+            Dim metricTons As Object = Volume * (SG15 - ((Temperature - 15) * 0.0007))
+            Return Math.Round(metricTons, 3)
 
         Catch ex As Exception
             Return ""
