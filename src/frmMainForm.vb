@@ -400,8 +400,6 @@ Public Class frmMainForm
             ' index of the first larger element; Not a turns that back into the insertion point.
             a = System.Array.BinarySearch(myArr, myObject)
 
-            Dim b As Integer = Not a
-
             If a < 0 Then
 
                 ' An insertion point past the last element means the value is above the table;
@@ -482,7 +480,7 @@ Public Class frmMainForm
 
             Array.Sort(soundarr)
 
-            Dim soundIndex() As Integer = FindMyObject(soundarr, CDbl(soundMeas))
+            Dim soundIndex() As Integer = FindMyObject(soundarr, soundMeas)
 
             Dim yLess As Double = dv(soundIndex(0))(0)
             Dim yMore As Double = dv(soundIndex(1))(0)
@@ -502,7 +500,7 @@ Public Class frmMainForm
 
             Array.Sort(trimarr)
 
-            Dim trimIndex() As Integer = FindMyObject(trimarr, CDbl(trim), 1, reverseTrim)
+            Dim trimIndex() As Integer = FindMyObject(trimarr, trim, 1, reverseTrim)
             Dim xLess As Double = dv.Table.Columns(trimIndex(0)).ColumnName
             Dim xMore As Double = dv.Table.Columns(trimIndex(1)).ColumnName
 
@@ -722,9 +720,7 @@ Public Class frmMainForm
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
 
-        Dim Result As Boolean = True
-
-        Result = CopyDataGrid(dgMain)
+        Call CopyDataGrid(dgMain)
 
     End Sub
 
@@ -895,8 +891,7 @@ Public Class frmMainForm
             End Using
             ds.AcceptChanges()
 
-            Dim table As New DataTable
-            table = FillLogTable(ds.Tables(0))
+            Dim table As DataTable = FillLogTable(ds.Tables(0))
             ds.Tables.RemoveAt(0)
             ds.Tables.Add(table)
 

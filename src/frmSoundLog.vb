@@ -41,8 +41,7 @@ Public Class frmSoundLog
     End Sub
 
     Private Sub tsCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCopy.Click
-        Dim b As Boolean = True
-        b = CopyDataGrid(dgrSoundLog)
+        Call CopyDataGrid(dgrSoundLog)
     End Sub
 
     Private Sub tsExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsExport.Click

@@ -227,9 +227,8 @@ Public Class frmTankSettings
   End Sub
 
   Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-    Dim success As Boolean = True
     ' Call subroutine to put data DataGridView on Clipboard 
-    success = CopyDataGrid(dgTankTable)
+    Call CopyDataGrid(dgTankTable)
   End Sub
 
   ''' <remarks>The first column will contain Sound values</remarks>
